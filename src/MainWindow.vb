@@ -37,6 +37,13 @@ Partial Public Class MainWindow
 
     Friend WithEvents CheckBox9 As System.Windows.Forms.CheckBox
 
+    ''' <summary>Window class style that gives the borderless window a drop shadow.</summary>
+    Private Const CS_DROPSHADOW As Integer = &H20000
+    ''' <summary>The rotating note shown last (1 to 5, 0 before the first tick).</summary>
+    Private notesID As Integer = 0
+    ''' <summary>How the wipe ended: OK, STOPPED or ERROR.</summary>
+    Private resultWas As String = "OK"
+
     ''' <summary>
     ''' The drop shadow is part of the window class style, which is read only when the window handle
     ''' is created, so changing it later has no effect until the handle is recreated.
@@ -286,6 +293,26 @@ Partial Public Class MainWindow
             notes.Text = UF.getTranslation("P065")
         End If
 
+    End Sub
+
+#End Region
+
+#Region "Wizard"
+
+    Private Sub MainWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        UF_apply_default_interface(Me, FloatType.Main, VA.SoftwareTitle, True, True, True, Nothing, panelLOADING, 0)
+        Me.BackColor = UFramework_Variable_ColorBackground
+        Me.Icon = System.Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
+        colorization()
+        translations()
+    End Sub
+
+    ''' <summary>Adds one row to the log shown on the report panel.</summary>
+    Private Sub add2log(ByVal text As String)
+        Dim row As New ListViewItem(CStr(ListView1.Items.Count + 1))
+        row.SubItems.Add(DateTime.Now.ToLongTimeString())
+        row.SubItems.Add(text)
+        ListView1.Items.Add(row)
     End Sub
 
 #End Region

@@ -1,0 +1,27 @@
+Imports Microsoft.Win32
+
+''' <summary>This program's own settings of the framework.</summary>
+Module appOnlySysSettings
+    Public UFramework_Variable_InstallAsAdmin As Boolean = True
+    Public UFramework_Variable_IsSoftwarePAYWARE As Boolean = True
+
+    Private Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+
+    Private Function UpdateCheckRunValue() As String
+        Return VA.SCN & " " & GetApplicationVersion(False) & " " & "check updates and exit"
+    End Function
+
+    ''' <summary>The computer's start runs the update check (protocol3).</summary>
+    Public Sub UF_systemExecutedDuringInstallation()
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)
+            key.SetValue(UpdateCheckRunValue(), """" & Application.ExecutablePath & """ protocol3")
+        End Using
+    End Sub
+
+    Public Sub UF_systemExecutedDuringUninstall()
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)
+            key.DeleteValue(UpdateCheckRunValue(), False)
+        End Using
+        KillFileIfExists(UpdatesFileName_ForAutoDownload())
+    End Sub
+End Module
