@@ -90,7 +90,7 @@ Public Class UF_FormAbout
             Dim browser As String
             browser = getURL_forJump2WebViaBrowser("Homepage")
             ' Any failure to open the browser is caught, so the click then does nothing.
-            Call System.Diagnostics.Process.Start(browser)
+            Call UF.OpenInBrowser(browser)
         Catch ex As Exception
 
         End Try
@@ -103,6 +103,6 @@ Public Class UF_FormAbout
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        System.Diagnostics.Process.Start(LinkLabel2.ImageKey)
+        UF.OpenInBrowser(LinkLabel2.ImageKey)
     End Sub
 End Class

@@ -145,7 +145,7 @@ Public Class UF_FormActivation
             panelZShow(ZPanel3, Me, 0)
 
             Dim url As String = getURL_forJump2WebViaBrowser("Support", "")
-            System.Diagnostics.Process.Start(url)
+            UF.OpenInBrowser(url)
 
             Exit Sub
 
@@ -198,11 +198,11 @@ Public Class UF_FormActivation
 
     Private Sub LinkLabel4_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
         Dim url As String = getURL_forJump2WebViaBrowser("ForgotKey", "")
-        System.Diagnostics.Process.Start(url)
+        UF.OpenInBrowser(url)
     End Sub
 
     Private Sub LinkLabel6_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles LinkLabel6.LinkClicked
         Dim url As String = getURL_forJump2WebViaBrowser("MyLicenses", "")
-        System.Diagnostics.Process.Start(url)
+        UF.OpenInBrowser(url)
     End Sub
 End Class

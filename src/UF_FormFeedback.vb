@@ -194,10 +194,10 @@ Public Class UF_FormFeedback
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        Process.Start(LinkLabel3.ImageKey)
+        UF.OpenInBrowser(LinkLabel3.ImageKey)
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Process.Start(LinkLabel2.ImageKey)
+        UF.OpenInBrowser(LinkLabel2.ImageKey)
     End Sub
 End Class

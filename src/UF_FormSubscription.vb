@@ -156,10 +156,10 @@ Public Class UF_FormSubscription
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start(LinkLabel1.ImageKey)
+        UF.OpenInBrowser(LinkLabel1.ImageKey)
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        System.Diagnostics.Process.Start(LinkLabel2.ImageKey)
+        UF.OpenInBrowser(LinkLabel2.ImageKey)
     End Sub
 End Class

@@ -183,7 +183,7 @@ Public Class UF_FormUpdates
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
 
         Dim myUrl As String = UF.getURL_forJump2WebViaBrowser("WhatsNew", "")
-        Process.Start(myUrl)
+        UF.OpenInBrowser(myUrl)
     End Sub
 
 
@@ -377,7 +377,7 @@ Public Class UF_FormUpdates
         '------------------------------------------------------------
         'Open link
         '------------------------------------------------------------
-        Process.Start(LinkLabel4.ImageKey)
+        UF.OpenInBrowser(LinkLabel4.ImageKey)
     End Sub
 
 
@@ -385,7 +385,7 @@ Public Class UF_FormUpdates
         '------------------------------------------------------------
         'Open link
         '------------------------------------------------------------
-        Process.Start(LinkLabel5.ImageKey)
+        UF.OpenInBrowser(LinkLabel5.ImageKey)
     End Sub
 #End Region
 

@@ -215,6 +215,18 @@ Public Class UF_Framework
         Return protocolScript
     End Function
 
+    ''' <summary>
+    ''' Opens address in the browser. Mono's shell start finds no handler for an address, so on
+    ''' Unix the desktop's xdg-open is started with it.
+    ''' </summary>
+    Public Shared Sub OpenInBrowser(ByVal address As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & address & """")
+        Else
+            Process.Start(address)
+        End If
+    End Sub
+
     Public Shared Function getURL_forJump2WebViaBrowser(ByVal where As String, Optional ByVal extra As String = "") As String
         Return ProtocolScriptAddress() & "?jump=" & Uri.EscapeDataString(where) & "&extra=" & Uri.EscapeDataString(extra) &
             "&scn=" & VA.SCN & "&version=" & GetApplicationVersion(True) & "&pcid=" & VA.PCID
@@ -323,10 +335,12 @@ Public Class UF_Framework
         End Using
     End Sub
 
-    ''' <summary>Sends every unhandled error to the error-report script.</summary>
+    ''' <summary>
+    ''' Sends every unhandled error of the started program to the error-report script; the
+    ''' application then ends.
+    ''' </summary>
     Public Shared Sub postInitialization(ByVal someForm As Form)
-        AddHandler Application.ThreadException, Sub(sender, e) ReportUnhandledError(e.Exception)
-        AddHandler AppDomain.CurrentDomain.UnhandledException, Sub(sender, e) ReportUnhandledError(CType(e.ExceptionObject, Exception))
+        AddHandler My.Application.UnhandledException, Sub(sender, e) ReportUnhandledError(e.Exception)
     End Sub
 
     Public Shared Sub ReportUnhandledError(ByVal ex As Exception)
@@ -342,7 +356,6 @@ Public Class UF_Framework
         Catch reportError As Exception
         End Try
         MsgBox(ex.Message, MsgBoxStyle.Critical, VA.SoftwareTitle)
-        End
     End Sub
 #End Region
 

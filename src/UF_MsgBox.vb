@@ -319,7 +319,7 @@ Public Class UF_MsgBox
         DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
     Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start(linkLabelURL)
+        UF.OpenInBrowser(linkLabelURL)
     End Sub
     Private Sub downloadImage_Tick(sender As System.Object, e As System.EventArgs) Handles downloadImage.Tick
         ' Disabled first so the tick fires only once instead of every millisecond.

@@ -179,7 +179,7 @@ Module UF_protocolsWithoutForms
     Public Sub protocol5_openWebSite()
         Try
             Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("Homepage", "")
-            Process.Start(webAddress2)
+            UF.OpenInBrowser(webAddress2)
         Catch ex As Exception
         End Try
     End Sub
@@ -187,7 +187,7 @@ Module UF_protocolsWithoutForms
     Public Sub protocol7_openSupportSite()
         Try
             Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("Support", "")
-            Process.Start(webAddress2)
+            UF.OpenInBrowser(webAddress2)
         Catch ex As Exception
         End Try
     End Sub
@@ -196,7 +196,7 @@ Module UF_protocolsWithoutForms
         If UF.MayIrun("PostInstallOpenWebSite", 3600 * 24, True) Then
             Try
                 Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("PostInstall", "")
-                Process.Start(webAddress2)
+                UF.OpenInBrowser(webAddress2)
             Catch ex As Exception
             End Try
         End If
@@ -206,7 +206,7 @@ Module UF_protocolsWithoutForms
     Public Sub protocol14_postUpdate1visible()
         Try
             Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("PostUpdate", "")
-            Process.Start(webAddress2)
+            UF.OpenInBrowser(webAddress2)
         Catch ex As Exception
         End Try
         End
@@ -219,7 +219,7 @@ Module UF_protocolsWithoutForms
         Process.Start(Application.ExecutablePath, CommandLineArguments)
         Try
             Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("PostHiddenUpdate", "")
-            Process.Start(webAddress2)
+            UF.OpenInBrowser(webAddress2)
         Catch ex As Exception
         End Try
         End

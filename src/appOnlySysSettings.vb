@@ -18,9 +18,11 @@ Module appOnlySysSettings
         End Using
     End Sub
 
+    ''' <summary>Removes the start-up values that the program writes (install, main window options).</summary>
     Public Sub UF_systemExecutedDuringUninstall()
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)
             key.DeleteValue(UpdateCheckRunValue(), False)
+            key.DeleteValue(VA.SoftwareTitle & " " & GetApplicationVersion(False), False)
         End Using
         KillFileIfExists(UpdatesFileName_ForAutoDownload())
     End Sub

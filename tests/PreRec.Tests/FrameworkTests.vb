@@ -1,5 +1,9 @@
 Public Class FrameworkTests
 
+    Public Sub New()
+        StubServer.Ensure()
+    End Sub
+
     <Fact>
     Public Sub PlainStartRestartsElevatedAndEnds()
         For Each id In RunningCopies("elevated")
