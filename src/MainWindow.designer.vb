@@ -481,9 +481,11 @@ Partial Class MainWindow
         'TrackBar1
         '
         Me.TrackBar1.Location = New System.Drawing.Point(40, 172)
+        Me.TrackBar1.Maximum = 6
         Me.TrackBar1.Name = "TrackBar1"
         Me.TrackBar1.Size = New System.Drawing.Size(520, 45)
         Me.TrackBar1.TabIndex = 5
+        Me.TrackBar1.Value = 4
         '
         'Label15
         '
@@ -504,6 +506,7 @@ Partial Class MainWindow
         'TrackBar2
         '
         Me.TrackBar2.Location = New System.Drawing.Point(40, 242)
+        Me.TrackBar2.Maximum = 10
         Me.TrackBar2.Name = "TrackBar2"
         Me.TrackBar2.Size = New System.Drawing.Size(520, 45)
         Me.TrackBar2.TabIndex = 8
@@ -631,6 +634,7 @@ Partial Class MainWindow
         '
         'Button12
         '
+        Me.Button12.Enabled = False
         Me.Button12.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button12.Location = New System.Drawing.Point(430, 410)
         Me.Button12.Name = "Button12"
@@ -809,7 +813,7 @@ Partial Class MainWindow
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(30, 110)
+        Me.Label16.Location = New System.Drawing.Point(30, 109)
         Me.Label16.Name = "Label16"
         Me.Label16.TabIndex = 3
         Me.Label16.Text = "Label16"
@@ -817,7 +821,7 @@ Partial Class MainWindow
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(30, 128)
+        Me.Label17.Location = New System.Drawing.Point(30, 126)
         Me.Label17.Name = "Label17"
         Me.Label17.TabIndex = 4
         Me.Label17.Text = "Label17"
@@ -825,7 +829,7 @@ Partial Class MainWindow
         'Label19
         '
         Me.Label19.AutoSize = True
-        Me.Label19.Location = New System.Drawing.Point(30, 146)
+        Me.Label19.Location = New System.Drawing.Point(30, 143)
         Me.Label19.Name = "Label19"
         Me.Label19.TabIndex = 5
         Me.Label19.Text = "Label19"
@@ -833,7 +837,7 @@ Partial Class MainWindow
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(30, 164)
+        Me.Label20.Location = New System.Drawing.Point(30, 160)
         Me.Label20.Name = "Label20"
         Me.Label20.TabIndex = 6
         Me.Label20.Text = "Label20"
@@ -867,6 +871,7 @@ Partial Class MainWindow
         '
         'LinkLabel4
         '
+        Me.LinkLabel4.Visible = False
         Me.LinkLabel4.AutoSize = True
         Me.LinkLabel4.Location = New System.Drawing.Point(380, 346)
         Me.LinkLabel4.Name = "LinkLabel4"

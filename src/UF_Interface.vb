@@ -33,8 +33,8 @@ Module UF_Interface
             AddHandler menuButton.Click, Sub() menu.Show(menuButton, New Point(0, menuButton.Height))
         End If
         ' Docked right in this order, close stands at the right edge.
-        If showClose Then AddStripButton(strip, "X", Sub() someForm.Close())
         If showMinimize Then AddStripButton(strip, "_", Sub() someForm.WindowState = FormWindowState.Minimized)
+        If showClose Then AddStripButton(strip, "X", Sub() someForm.Close())
 
         If movable Then
             For Each grip As Control In {strip, caption}

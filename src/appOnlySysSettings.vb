@@ -5,9 +5,9 @@ Module appOnlySysSettings
     Public UFramework_Variable_InstallAsAdmin As Boolean = True
     Public UFramework_Variable_IsSoftwarePAYWARE As Boolean = True
 
-    Private Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+    Public Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
 
-    Private Function UpdateCheckRunValue() As String
+    Public Function UpdateCheckRunValue() As String
         Return VA.SCN & " " & GetApplicationVersion(False) & " " & "check updates and exit"
     End Function
 

@@ -90,6 +90,10 @@ Module StubServer
         Dim closer As New Timer With {.Interval = 100}
         AddHandler closer.Tick, Sub()
                                     For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If TypeOf box Is UF_MsgBox Then
+                                            texts.Add(CType(box, UF_MsgBox).Label2.Text)
+                                            CType(box, UF_MsgBox).OKButton.PerformClick()
+                                        End If
                                         If box.GetType().Name <> "MessageBoxForm" Then Continue For
                                         texts.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
                                         box.Close()
