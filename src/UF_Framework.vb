@@ -183,6 +183,8 @@ Public Class UF_Framework
         Return key
     End Function
 
+    Private Shared ReadOnly articlePicker As New Random()
+
     ''' <summary>A random article: its title (LRSn) and the address that opens it.</summary>
     Public Shared Function LRS_getOne() As Tuple(Of String, String)
         getTranslation("LRS1")
@@ -190,8 +192,7 @@ Public Class UF_Framework
         Do While english.ContainsKey("LRS" & (count + 1))
             count += 1
         Loop
-        Randomize()
-        Dim chosen As Integer = Int(Rnd() * count) + 1
+        Dim chosen As Integer = articlePicker.Next(1, count + 1)
         Return New Tuple(Of String, String)(getTranslation("LRS" & chosen), getURL_forJump2WebViaBrowser("Article", CStr(chosen)))
     End Function
 #End Region
