@@ -75,4 +75,17 @@ Public Class FrameworkTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AboutShowsVersionPcidAndLicenceAndCopiesThePcid()
+        Using window As New UF_FormAbout()
+            window.Show()
+            Assert.Equal(GetApplicationVersion(True), window.Label2.Text)
+            Assert.Equal(VA.PCID, window.Label5.Text)
+            Assert.Equal(getTranslation("C003"), window.Label14.Text)
+            Dim messages As List(Of String) = AnswerMessageBoxes(Sub() window.Label5.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window.Label5, {EventArgs.Empty}))
+            Assert.Single(messages)
+            Assert.Equal(VA.PCID, Clipboard.GetText())
+        End Using
+    End Sub
+
 End Class
