@@ -347,10 +347,6 @@ Partial Public Class MainWindow
         Return (bytes / 1048576.0).ToString("0.0") & " MB"
     End Function
 
-    Private Function StartWithComputerRunValue() As String
-        Return VA.SoftwareTitle & " " & GetApplicationVersion(False)
-    End Function
-
     ''' <summary>Writes a start-up value (Nothing removes it).</summary>
     Private Sub SetStartupValue(ByVal valueName As String, ByVal command As String)
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)

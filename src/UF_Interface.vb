@@ -23,12 +23,10 @@ Module UF_Interface
 
         If floatType = FloatType.Main Then
             Dim menu As New ContextMenuStrip()
-            menu.Items.Add(getTranslation("M001"), Nothing, Sub() Process.Start(Application.ExecutablePath, "protocol1"))
-            menu.Items.Add(getTranslation("M002"), Nothing, Sub() Process.Start(Application.ExecutablePath, "protocol8"))
-            menu.Items.Add(getTranslation("M003"), Nothing, Sub() Process.Start(Application.ExecutablePath, "protocol9"))
-            menu.Items.Add(getTranslation("M004"), Nothing, Sub() Process.Start(Application.ExecutablePath, "protocol10"))
-            menu.Items.Add(getTranslation("M005"), Nothing, Sub() Process.Start(Application.ExecutablePath, "protocol5"))
-            menu.Items.Add(getTranslation("M006"), Nothing, Sub() Process.Start(Application.ExecutablePath, "protocol7"))
+            For Each item As String() In {({"M001", "protocol1"}), ({"M002", "protocol8"}), ({"M003", "protocol9"}), ({"M004", "protocol10"}), ({"M005", "protocol5"}), ({"M006", "protocol7"})}
+                Dim protocol As String = item(1)
+                menu.Items.Add(getTranslation(item(0)), Nothing, Sub() Process.Start(Application.ExecutablePath, protocol))
+            Next
             Dim menuButton As Label = AddStripButton(strip, "≡", Nothing)
             AddHandler menuButton.Click, Sub() menu.Show(menuButton, New Point(0, menuButton.Height))
         End If

@@ -11,6 +11,11 @@ Module appOnlySysSettings
         Return VA.SCN & " " & GetApplicationVersion(False) & " " & "check updates and exit"
     End Function
 
+    ''' <summary>The start-up value that starts the program with the computer (main window option).</summary>
+    Public Function StartWithComputerRunValue() As String
+        Return VA.SoftwareTitle & " " & GetApplicationVersion(False)
+    End Function
+
     ''' <summary>The computer's start runs the update check (protocol3).</summary>
     Public Sub UF_systemExecutedDuringInstallation()
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)
@@ -22,8 +27,7 @@ Module appOnlySysSettings
     Public Sub UF_systemExecutedDuringUninstall()
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)
             key.DeleteValue(UpdateCheckRunValue(), False)
-            key.DeleteValue(VA.SoftwareTitle & " " & GetApplicationVersion(False), False)
+            key.DeleteValue(StartWithComputerRunValue(), False)
         End Using
-        KillFileIfExists(UpdatesFileName_ForAutoDownload())
     End Sub
 End Module
