@@ -461,7 +461,7 @@ Partial Public Class MainWindow
     Private Sub TrackBar_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar1.ValueChanged, TrackBar2.ValueChanged
         Label10.Text = String.Format(getTranslation("P085"), FillerFileSize() \ 1048576)
         Label14.Text = String.Format(getTranslation("P094"), TrackBar2.Value * 100)
-        If sender IsNot Nothing Then SettingsSave("Options", CType(sender, TrackBar).Name, CType(sender, TrackBar).Value)
+        If sender IsNot Nothing AndAlso IsHandleCreated Then SettingsSave("Options", CType(sender, TrackBar).Name, CType(sender, TrackBar).Value)
     End Sub
 
     Private Function FillerFileSize() As Integer

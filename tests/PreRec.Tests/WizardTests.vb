@@ -167,6 +167,7 @@ Public Class WizardTests
         Using window As MainWindow = OpenWizard()
             ClickOn(window.CheckBox3)
             ClickOn(window.CheckBox7)
+            window.TrackBar1.Value = 0
             readBack = window.CheckBox3.Checked
             startWithComputer = window.CheckBox7.Checked
         End Using
@@ -174,6 +175,8 @@ Public Class WizardTests
         Using window As MainWindow = OpenWizard()
             Assert.Equal(readBack, window.CheckBox3.Checked)
             Assert.Equal(startWithComputer, window.CheckBox7.Checked)
+            Assert.Equal(String.Format(getTranslation("P085"), 1), window.Label10.Text)
+            window.TrackBar1.Value = 4
             ClickOn(window.CheckBox3)
             ClickOn(window.CheckBox7)
         End Using
