@@ -34,7 +34,7 @@ Public Class Launcher
                     Dim thisProcess As Process
                     thisProcess = Process.GetCurrentProcess
                     ' Any failure here is ignored, so the main window still opens.
-                    thisProcess.PriorityClass = ProcessPriorityClass.RealTime
+                    thisProcess.PriorityClass = ProcessPriorityClass.High
                 Catch ex As Exception
                 End Try
             End If

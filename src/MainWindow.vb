@@ -315,7 +315,8 @@ Partial Public Class MainWindow
 
     ''' <summary>
     ''' The fill of each pass of the methods RadioButton11..15: a byte value, or -1 for random
-    ''' data. The writer sends ASCII text, so every value stays below 128.
+    ''' data. The writer sends UTF-8 text, where only values below 128 take one byte each, so every
+    ''' value stays below 128.
     ''' </summary>
     Private Shared ReadOnly MethodPasses As Integer()() = {
         New Integer() {0},
@@ -587,7 +588,7 @@ Partial Public Class MainWindow
                     End Try
                 Loop
                 If Not flushed Then Exit Do
-                If CheckBox3.Checked AndAlso Not IO.File.ReadAllBytes(file).SequenceEqual(System.Text.Encoding.ASCII.GetBytes(content)) Then
+                If CheckBox3.Checked AndAlso Not IO.File.ReadAllBytes(file).SequenceEqual(System.Text.Encoding.UTF8.GetBytes(content)) Then
                     resultWas = "ERROR"
                     add2log(String.Format(getTranslation("P101"), file))
                 End If

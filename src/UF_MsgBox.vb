@@ -328,10 +328,12 @@ Public Class UF_MsgBox
         If Len(someImageURL) = 0 Then Exit Sub
         Dim bmp As Bitmap
         Try
-            Dim client As New WebClient()
-            ' DownloadData blocks, and timer ticks run on the UI thread, so the dialog stops
-            ' responding until the download ends.
-            Dim bytes() As Byte = client.DownloadData(someImageURL)
+            Dim bytes() As Byte
+            Using client As New WebClient()
+                ' DownloadData blocks, and timer ticks run on the UI thread, so the dialog stops
+                ' responding until the download ends.
+                bytes = client.DownloadData(someImageURL)
+            End Using
             Dim MS As New MemoryStream(bytes)
             bmp = New Bitmap(MS)
             PictureBox1.Image = bmp

@@ -15,6 +15,8 @@ Public Class FrameworkTests
         Try
             Assert.True(WaitFor(Function() RunningCopies("elevated").Count = 1, 30))
             Assert.True(WaitFor(Function() SettingsGet("General", "CommandLineArguments") = "elevated", 30))
+            ' The elevated copy runs at a raised priority, below real time.
+            Assert.True(WaitFor(Function() Process.GetProcessById(RunningCopies("elevated")(0)).PriorityClass = ProcessPriorityClass.High, 30))
         Finally
             For Each id In RunningCopies("elevated")
                 Process.GetProcessById(id).Kill()

@@ -119,6 +119,13 @@ Public Class WizardTests
             StartAndWait(window)
             Assert.EndsWith(getTranslation("P087"), window.reportText.Text)
             Assert.True(window.ListView1.Items.Count >= 3)
+
+            ' The writer keeps each character of the text it is handed.
+            Dim written As String = Path.Combine(disk.MountPoint, "1")
+            GetType(MainWindow).GetMethod("MainWizard_sendEMAILIAsync", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {1, "Grüße", disk.MountPoint})
+            Assert.True(WaitFor(Function() File.Exists(written) AndAlso New FileInfo(written).Length = 7, 10))
+            Assert.Equal("Grüße", File.ReadAllText(written))
+            File.Delete(written)
         End Using
         Assert.Empty(FilesLeft())
         Assert.False(disk.ImageHolds(marker))
