@@ -76,7 +76,7 @@ Partial Class MainWindow
         Me.panelREADY = New System.Windows.Forms.Panel()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
-        Me.dbukva = New System.Windows.Forms.Label()
+        Me.chosenDiskName = New System.Windows.Forms.Label()
         Me.CheckBox8 = New System.Windows.Forms.CheckBox()
         Me.Button11 = New System.Windows.Forms.Button()
         Me.Button6 = New System.Windows.Forms.Button()
@@ -647,7 +647,7 @@ Partial Class MainWindow
         Me.panelREADY.Controls.Add(Me.Button6)
         Me.panelREADY.Controls.Add(Me.Button11)
         Me.panelREADY.Controls.Add(Me.CheckBox8)
-        Me.panelREADY.Controls.Add(Me.dbukva)
+        Me.panelREADY.Controls.Add(Me.chosenDiskName)
         Me.panelREADY.Controls.Add(Me.Label9)
         Me.panelREADY.Controls.Add(Me.Label8)
         Me.panelREADY.Location = New System.Drawing.Point(0, 0)
@@ -673,14 +673,14 @@ Partial Class MainWindow
         Me.Label9.TabIndex = 1
         Me.Label9.Text = "Label9"
         '
-        'dbukva
+        'chosenDiskName
         '
-        Me.dbukva.AutoSize = True
-        Me.dbukva.Font = New System.Drawing.Font("Tahoma", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.dbukva.Location = New System.Drawing.Point(30, 285)
-        Me.dbukva.Name = "dbukva"
-        Me.dbukva.TabIndex = 2
-        Me.dbukva.Text = "dbukva"
+        Me.chosenDiskName.AutoSize = True
+        Me.chosenDiskName.Font = New System.Drawing.Font("Tahoma", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chosenDiskName.Location = New System.Drawing.Point(30, 285)
+        Me.chosenDiskName.Name = "chosenDiskName"
+        Me.chosenDiskName.TabIndex = 2
+        Me.chosenDiskName.Text = "chosenDiskName"
         '
         'CheckBox8
         '

@@ -9,7 +9,7 @@ Partial Public Class MainWindow
     Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
     Friend WithEvents reportText As System.Windows.Forms.Label
     Friend WithEvents shutDownInfo As System.Windows.Forms.Label
-    Friend WithEvents dbukva As System.Windows.Forms.Label
+    Friend WithEvents chosenDiskName As System.Windows.Forms.Label
     Friend WithEvents CheckBox6 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
@@ -394,7 +394,7 @@ Partial Public Class MainWindow
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         If ChosenDisk() Is Nothing Then Beep() : Exit Sub
-        dbukva.Text = ChosenDisk().Name
+        chosenDiskName.Text = ChosenDisk().Name
         ShowStep(panelDISKSELECTOR, panelCLEANINGMETHOD)
     End Sub
 
@@ -436,7 +436,7 @@ Partial Public Class MainWindow
 
     ''' <summary>A last confirmation, then the cleaning starts.</summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
-        Using confirmation As New UF_MsgBox With {.textHeader = getTranslation("P012"), .textMessage = String.Format(getTranslation("P092"), dbukva.Text),
+        Using confirmation As New UF_MsgBox With {.textHeader = getTranslation("P012"), .textMessage = String.Format(getTranslation("P092"), chosenDiskName.Text),
                                                    .button1text = getTranslation("P004"), .button2text = getTranslation("P062"), .button2show = True}
             If confirmation.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         End Using
@@ -571,7 +571,7 @@ Partial Public Class MainWindow
                 Dim id As Integer = files.Count + 1
                 Dim file As String = folder & "\" & CStr(id)
                 files.Add(file)
-                MainWizard_sendEMAILIAsync(id, content, folder)
+                MainWizard_writeFillerFileAsync(id, content, folder)
                 ' The file is done once the writer has closed it; its data must then reach the disk
                 ' before the file is removed.
                 Dim flushed As Boolean = False

@@ -88,7 +88,7 @@ Public Class WizardTests
         If Not window.CheckBox5.Checked Then ClickOn(window.CheckBox5)
         window.Button12.PerformClick()
         Assert.True(window.panelREADY.Visible)
-        Assert.Equal(disk.MountPoint, window.dbukva.Text)
+        Assert.Equal(disk.MountPoint, window.chosenDiskName.Text)
     End Sub
 
     Private Shared Sub StartAndWait(ByVal window As MainWindow)
@@ -122,7 +122,7 @@ Public Class WizardTests
 
             ' The writer keeps each character of the text it is handed.
             Dim written As String = Path.Combine(disk.MountPoint, "1")
-            GetType(MainWindow).GetMethod("MainWizard_sendEMAILIAsync", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {1, "Grüße", disk.MountPoint})
+            GetType(MainWindow).GetMethod("MainWizard_writeFillerFileAsync", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, {1, "Grüße", disk.MountPoint})
             Assert.True(WaitFor(Function() File.Exists(written) AndAlso New FileInfo(written).Length = 7, 10))
             Assert.Equal("Grüße", File.ReadAllText(written))
             File.Delete(written)
