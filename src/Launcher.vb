@@ -8,8 +8,6 @@ Public Class Launcher
     ''' Check elevation before building main window after initialization
     ''' </summary>
     Private Sub Launcher_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim goAnalyze As Boolean = False
-
         ' A True result stops startup here, so the launcher closes before post-initialization
         ' runs.
         If UF.sysInitialization(Me) Then
@@ -21,8 +19,8 @@ Public Class Launcher
         ' A launch with no arguments restarts the program with "elevated" and always ends this
         ' copy, whether or not the restart succeeded.
         If My.Application.CommandLineArgs.Count = 0 Then
-            Dim resultCode As Boolean = UF.RunAppAsAdministrator(Application.ExecutablePath, "elevated", ProcessWindowStyle.Normal)
-            If resultCode = False Then
+            Dim restarted As Boolean = UF.RunAppAsAdministrator(Application.ExecutablePath, "elevated", ProcessWindowStyle.Normal)
+            If restarted = False Then
                 MsgBox(UF.getTranslation("P077"), MsgBoxStyle.Exclamation, UF.VA.SoftwareTitle)
             End If
             End

@@ -14,7 +14,7 @@ Public Class UF_FormActivation
 
 
     Private Sub UF_FormActivation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Call UF_apply_default_interface(Me, 1, VA.SoftwareTitle, False, True, True, Nothing, ZPanel2, 0)
+        Call UF_apply_default_interface(Me, FloatType.Message, VA.SoftwareTitle, False, True, True, Nothing, ZPanel2, 0)
         Me.Text = VA.SoftwareTitle
 
         Me.BackColor = UFramework_Variable_ColorBackground

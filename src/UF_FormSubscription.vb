@@ -17,7 +17,7 @@ Public Class UF_FormSubscription
     Private Sub UF_FormSubscription_Load(sender As Object, e As EventArgs) _
                     Handles MyBase.Load
         'customize form
-        UF_Interface.UF_apply_default_interface(Me, 1, UF.VA.SoftwareTitle, False, True, True, Nothing, Me.ZPanel1, 0)
+        UF_Interface.UF_apply_default_interface(Me, UF.FloatType.Message, UF.VA.SoftwareTitle, False, True, True, Nothing, Me.ZPanel1, 0)
         Text = UF.VA.SoftwareTitle
 
         Me.BackColor = UF.UFramework_Variable_ColorBackground

@@ -92,7 +92,7 @@ Public Class UF_FormUpdates
         '-----------------------------------------
         'Default window setup
         '-----------------------------------------
-        UF_apply_default_interface(Me, 1, VA.SoftwareTitle, False, True, True, Nothing, ZPanel1, 0)
+        UF_apply_default_interface(Me, FloatType.Message, VA.SoftwareTitle, False, True, True, Nothing, ZPanel1, 0)
 
         panelZHide(ZPanel1, Me)
         panelZHide(ZPanel2, Me)

@@ -164,7 +164,7 @@ Public Class UF_MsgBox
 
     Private Sub DialogBoxForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        UF_Interface.UF_apply_default_interface(Me, 1, UF.VA.SoftwareTitle, False, False, False, Nothing, Nothing, 0)
+        UF_Interface.UF_apply_default_interface(Me, UF.FloatType.Message, UF.VA.SoftwareTitle, False, False, False, Nothing, Nothing, 0)
         Icon = Icon.ExtractAssociatedIcon(Application.ExecutablePath)
 
         ' apply interface on forms
