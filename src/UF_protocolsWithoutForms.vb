@@ -19,11 +19,11 @@ Module UF_protocolsWithoutForms
 
         If isError = True Then
         Else
-            Dim var_ServerResponseVER As String = UF.SettingsGet("ServerResponse", "Version")
-            If var_ServerResponseVER <> UF.GetApplicationVersion(True) Then
-                If var_ServerResponseVER.Split(".")(0) = UF.GetApplicationVersion(False) Then
-                    Dim var_ServerResponseVER_updatesfile As String = UF.GetProgramFileVersion(UF.UpdatesFileName_ForAutoDownload(), True)
-                    If var_ServerResponseVER_updatesfile <> var_ServerResponseVER Then
+            Dim serverVersion As String = UF.SettingsGet("ServerResponse", "Version")
+            If serverVersion <> UF.GetApplicationVersion(True) Then
+                If serverVersion.Split(".")(0) = UF.GetApplicationVersion(False) Then
+                    Dim downloadedSetupVersion As String = UF.GetProgramFileVersion(UF.UpdatesFileName_ForAutoDownload(), True)
+                    If downloadedSetupVersion <> serverVersion Then
                         Process.Start(Application.ExecutablePath, "protocol16")
                     Else
                     End If
@@ -39,16 +39,16 @@ Module UF_protocolsWithoutForms
 
     ' protocol16 & client16 ARE USED IN protocol3
     Public Sub protocol16_downloadEXE()
-        Dim var_Url As String = UF.SettingsGet("ServerResponse", "SetupEXE")
-        Dim var_UrlSize As String = UF.SettingsGet("ServerResponse", "SetupSize")
-        If Len(var_Url) = 0 Then End
-        If IsNumeric(var_UrlSize) = False Then End
+        Dim setupUrl As String = UF.SettingsGet("ServerResponse", "SetupEXE")
+        Dim setupSize As String = UF.SettingsGet("ServerResponse", "SetupSize")
+        If Len(setupUrl) = 0 Then End
+        If IsNumeric(setupSize) = False Then End
         Randomize()
         UF_tempFileName = UF.UpdatesFileName_ForAutoDownload() & ".temp." & CStr(Int(Rnd() * 9999999))
         Try
             Dim client16 As System.Net.WebClient = New System.Net.WebClient()
             AddHandler client16.DownloadFileCompleted, AddressOf client16_DownloadCompleted
-            client16.DownloadFileAsync(New Uri(var_Url), UF_tempFileName)
+            client16.DownloadFileAsync(New Uri(setupUrl), UF_tempFileName)
         Catch ex As Exception
             End
         End Try
@@ -56,19 +56,18 @@ Module UF_protocolsWithoutForms
 
     Private Sub client16_DownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         If UF.CheckFile(UF_tempFileName) Then
-            Dim var_UrlSize As String = UF.SettingsGet("ServerResponse", "SetupSize")
-            If IsNumeric(var_UrlSize) Then
-                Dim localFileSIZE As Long = Int(var_UrlSize)
-                Dim localFileSIZE_f As Long = 0
+            Dim setupSize As String = UF.SettingsGet("ServerResponse", "SetupSize")
+            If IsNumeric(setupSize) Then
+                Dim expectedSize As Long = Int(setupSize)
+                Dim downloadedSize As Long = 0
 
                 Try
-                    Dim DOOWNFI As System.IO.FileInfo = New System.IO.FileInfo(UF_tempFileName)
-                    localFileSIZE_f = DOOWNFI.Length
+                    downloadedSize = New System.IO.FileInfo(UF_tempFileName).Length
                 Catch ex As Exception
-                    localFileSIZE_f = 0
+                    downloadedSize = 0
                 End Try
 
-                If localFileSIZE <> localFileSIZE_f Or localFileSIZE_f = 0 Then
+                If expectedSize <> downloadedSize Or downloadedSize = 0 Then
                     UF.KillFileIfExists(UF_tempFileName)
                 Else
                     ' THE DOWNLOAD IS ok
@@ -112,9 +111,9 @@ Module UF_protocolsWithoutForms
 
         UF_systemExecutedDuringInstallation()
 
-        Dim var_ServerResponseVER As String = UF.SettingsGet("ServerResponse", "Version")
-        If Len(var_ServerResponseVER) > 0 Then
-            If var_ServerResponseVER <> UF.GetApplicationVersion(True) Then
+        Dim serverVersion As String = UF.SettingsGet("ServerResponse", "Version")
+        If Len(serverVersion) > 0 Then
+            If serverVersion <> UF.GetApplicationVersion(True) Then
                 'THERE IS A NEW VERSION AND PERHAPS AN UPDATE
                 'SO BEFORE THE CYCLE OF UPDATES IS OVER SOME APP IS ALREADY DOWNLOADED
                 'NOW WE SHOULD CHECK WHETHER IT IS DOWNLOADED AND IF NOT
@@ -139,24 +138,24 @@ Module UF_protocolsWithoutForms
 
         UF_systemExecutedDuringUninstall()
 
-        Dim KEYVAL_START_ver1 As String
-        Dim KEYVAL_START_ver2 As String
+        Dim updateCheckCommand As String
+        Dim startWithComputerCommand As String
 
         Try
-            KEYVAL_START_ver1 = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", UF.VA.SCN & " " & CStr(My.Application.Info.Version.Major) & " " & "check updates and exit", ""))
-            If Len(KEYVAL_START_ver1) > 0 Then
-                Dim key2123 As RegistryKey
-                key2123 = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-                key2123.DeleteValue(UF.VA.SCN & " " & CStr(My.Application.Info.Version.Major) & " " & "check updates and exit", False)
+            updateCheckCommand = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", UF.VA.SCN & " " & CStr(My.Application.Info.Version.Major) & " " & "check updates and exit", ""))
+            If Len(updateCheckCommand) > 0 Then
+                Dim startupKey As RegistryKey
+                startupKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                startupKey.DeleteValue(UF.VA.SCN & " " & CStr(My.Application.Info.Version.Major) & " " & "check updates and exit", False)
             End If
         Catch
         End Try
         Try
-            KEYVAL_START_ver2 = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", UF.VA.SoftwareTitle & " " & CStr(My.Application.Info.Version.Major), ""))
-            If Len(KEYVAL_START_ver2) > 0 Then
-                Dim key2123 As RegistryKey
-                key2123 = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-                key2123.DeleteValue(UF.VA.SoftwareTitle & " " & CStr(My.Application.Info.Version.Major), False)
+            startWithComputerCommand = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", UF.VA.SoftwareTitle & " " & CStr(My.Application.Info.Version.Major), ""))
+            If Len(startWithComputerCommand) > 0 Then
+                Dim startupKey As RegistryKey
+                startupKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+                startupKey.DeleteValue(UF.VA.SoftwareTitle & " " & CStr(My.Application.Info.Version.Major), False)
             End If
         Catch
         End Try
@@ -178,16 +177,16 @@ Module UF_protocolsWithoutForms
 
     Public Sub protocol5_openWebSite()
         Try
-            Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("Homepage", "")
-            UF.OpenInBrowser(webAddress2)
+            Dim webAddress As String = UF.getURL_forJump2WebViaBrowser("Homepage", "")
+            UF.OpenInBrowser(webAddress)
         Catch ex As Exception
         End Try
     End Sub
 
     Public Sub protocol7_openSupportSite()
         Try
-            Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("Support", "")
-            UF.OpenInBrowser(webAddress2)
+            Dim webAddress As String = UF.getURL_forJump2WebViaBrowser("Support", "")
+            UF.OpenInBrowser(webAddress)
         Catch ex As Exception
         End Try
     End Sub
@@ -195,8 +194,8 @@ Module UF_protocolsWithoutForms
     Public Sub protocol12_postInstall()
         If UF.MayIrun("PostInstallOpenWebSite", 3600 * 24, True) Then
             Try
-                Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("PostInstall", "")
-                UF.OpenInBrowser(webAddress2)
+                Dim webAddress As String = UF.getURL_forJump2WebViaBrowser("PostInstall", "")
+                UF.OpenInBrowser(webAddress)
             Catch ex As Exception
             End Try
         End If
@@ -205,8 +204,8 @@ Module UF_protocolsWithoutForms
 
     Public Sub protocol14_postUpdate1visible()
         Try
-            Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("PostUpdate", "")
-            UF.OpenInBrowser(webAddress2)
+            Dim webAddress As String = UF.getURL_forJump2WebViaBrowser("PostUpdate", "")
+            UF.OpenInBrowser(webAddress)
         Catch ex As Exception
         End Try
         End
@@ -218,8 +217,8 @@ Module UF_protocolsWithoutForms
         CommandLineArguments = UF.SettingsGet("General", "CommandLineArguments")
         Process.Start(Application.ExecutablePath, CommandLineArguments)
         Try
-            Dim webAddress2 As String = UF.getURL_forJump2WebViaBrowser("PostHiddenUpdate", "")
-            UF.OpenInBrowser(webAddress2)
+            Dim webAddress As String = UF.getURL_forJump2WebViaBrowser("PostHiddenUpdate", "")
+            UF.OpenInBrowser(webAddress)
         Catch ex As Exception
         End Try
         End
