@@ -141,13 +141,13 @@ Public Class UF_FormUpdates
             'Parse information, build strings
             '--------------------------------------------
             Dim vercode As String = UF.SettingsGet("ServerResponse", "Version")
-            Dim dat As Double = Int(UF.SettingsGet("ServerResponse", "ReleaseDate"))
+            Dim releaseSeconds As Double = Int(UF.SettingsGet("ServerResponse", "ReleaseDate"))
             Dim origin As New DateTime(1970, 1, 1, 0, 0, 0, 0)
-            Dim debugDate As DateTime = origin.AddSeconds(dat)
-            Dim datstr As String = debugDate.Day & " " & MonthName(debugDate.Month) & " " & debugDate.Year
+            Dim releaseDate As DateTime = origin.AddSeconds(releaseSeconds)
+            Dim releaseDateText As String = releaseDate.Day & " " & MonthName(releaseDate.Month) & " " & releaseDate.Year
 
             Label3.Text = getTranslation("C018") + ": " + vercode + vbCrLf + _
-                getTranslation("C019") + ": " + datstr + vbCrLf + getTranslation("C036")
+                getTranslation("C019") + ": " + releaseDateText + vbCrLf + getTranslation("C036")
 
             '--------------------------------------------
             'If there is new version
@@ -233,8 +233,8 @@ Public Class UF_FormUpdates
     '========================================================================================
     Private Sub client_ProgressChanged(sender As Object, e As System.Net.DownloadProgressChangedEventArgs)
 
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
 
         Label5.Text = getTranslation("C027") & vbCrLf & _
@@ -259,20 +259,19 @@ Public Class UF_FormUpdates
         End If
 
         'Check if we have exactly the same file that server sent
-        Dim wasbytetext As String = UF.SettingsGet("ServerResponse", "SetupSize")
+        Dim setupSize As String = UF.SettingsGet("ServerResponse", "SetupSize")
 
-        If IsNumeric(wasbytetext) Then
+        If IsNumeric(setupSize) Then
 
-            Dim wasbyte As Long = Int(wasbytetext)
-            Dim weHaveNow As Long = 0
+            Dim expectedSize As Long = Int(setupSize)
+            Dim downloadedSize As Long = 0
             Try
-                Dim fi As New System.IO.FileInfo(UF_tempFileName4down)
-                weHaveNow = fi.Length
+                downloadedSize = New System.IO.FileInfo(UF_tempFileName4down).Length
             Catch ex As Exception
-                weHaveNow = 0
+                downloadedSize = 0
             End Try
 
-            If wasbyte <> weHaveNow Or weHaveNow = 0 Then
+            If expectedSize <> downloadedSize Or downloadedSize = 0 Then
 
                 UF.KillFileIfExists(UF_tempFileName4down)
                 MsgBox("ERROR #D2" & vbCrLf & getTranslation("C028"), MsgBoxStyle.Exclamation, VA.SoftwareTitle)
