@@ -60,14 +60,14 @@ Public Class UF_FormAbout
         LinkLabel2.ImageKey = LRS.Item2
 
         'Texts of the labels
-        Dim filewt As DateTime
+        Dim creationTime As DateTime
         Label1.Text = getTranslation("C049")
         Label2.Text = GetApplicationVersion(True)
         ' Creation time of the executable file, so a copy or reinstall shows the date the file was
         ' written there.
-        filewt = System.IO.File.GetCreationTime(Application.ExecutablePath)
+        creationTime = System.IO.File.GetCreationTime(Application.ExecutablePath)
         ' The date becomes text in the current culture's format.
-        Label3.Text = filewt
+        Label3.Text = creationTime
         Label4.Text = VA.SoftwareTitle
         Label5.Text = VA.PCID
         'labels
@@ -87,10 +87,10 @@ Public Class UF_FormAbout
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Try
-            Dim browser As String
-            browser = getURL_forJump2WebViaBrowser("Homepage")
+            Dim homepage As String
+            homepage = getURL_forJump2WebViaBrowser("Homepage")
             ' Any failure to open the browser is caught, so the click then does nothing.
-            Call UF.OpenInBrowser(browser)
+            Call UF.OpenInBrowser(homepage)
         Catch ex As Exception
 
         End Try

@@ -14,7 +14,7 @@ Public Class UF_FormFeedback
     Private Sub UF_FormFeedback_Load(sender As Object, e As EventArgs) Handles Me.Load
         UF_Interface.UF_apply_default_interface(Me, UF.FloatType.Message, UF.VA.SoftwareTitle, True, True, True, Nothing, ZPanel1, 0)
 
-        '載入主題
+        'theme
         Text = UF.VA.SoftwareTitle
         BackColor = UFramework_Variable_ColorBackground
         Icon = System.Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
@@ -34,14 +34,14 @@ Public Class UF_FormFeedback
         LinkLabel2.LinkColor = UFramework_Variable_ColorLinkOnBackground
         LinkLabel3.LinkColor = UFramework_Variable_ColorLinkOnBackground
 
-        ' Item1 is the shown text. Item2 is kept in ImageKey and opened by Process.Start on click.
-        Dim a As Tuple(Of String, String) = UF.LRS_getOne
-        LinkLabel2.Text = a.Item1
-        LinkLabel2.ImageKey = a.Item2
+        ' Item1 is the shown text. Item2 is kept in ImageKey and opened in the browser on click.
+        Dim firstArticle As Tuple(Of String, String) = UF.LRS_getOne
+        LinkLabel2.Text = firstArticle.Item1
+        LinkLabel2.ImageKey = firstArticle.Item2
 
-        Dim b As Tuple(Of String, String) = UF.LRS_getOne
-        LinkLabel3.Text = b.Item1
-        LinkLabel3.ImageKey = b.Item2
+        Dim secondArticle As Tuple(Of String, String) = UF.LRS_getOne
+        LinkLabel3.Text = secondArticle.Item1
+        LinkLabel3.ImageKey = secondArticle.Item2
 
         re_color_buttons(0)
         LinkLabel1.LinkColor = UFramework_Variable_ColorLinkOnBackground

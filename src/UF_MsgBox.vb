@@ -162,7 +162,7 @@ Public Class UF_MsgBox
         End Set
     End Property
 
-    Private Sub DialogBoxForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub UF_MsgBox_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         UF_Interface.UF_apply_default_interface(Me, UF.FloatType.Message, UF.VA.SoftwareTitle, False, False, False, Nothing, Nothing, 0)
         Icon = Icon.ExtractAssociatedIcon(Application.ExecutablePath)
@@ -250,15 +250,15 @@ Public Class UF_MsgBox
 
             Try
                 Dim imageWidth As Integer = 64
-                Dim tbm As New Bitmap(imageWidth, imageWidth)
-                Using g As Graphics = Graphics.FromImage(tbm)
+                Dim thumbnail As New Bitmap(imageWidth, imageWidth)
+                Using g As Graphics = Graphics.FromImage(thumbnail)
                     g.Clear(Color.Transparent)
                     g.DrawImage(someImageFILE, New Rectangle(0, 0, imageWidth, imageWidth))
                 End Using
-                PictureBox1.Image = tbm
+                PictureBox1.Image = thumbnail
 
             Catch ex As Exception
-                ' afbeelding is corrupt, dus niet laden
+                ' the image is corrupt, so it is not loaded
             End Try
             PictureBox1.Image = UF.SetImageOpacity(PictureBox1.Image, 0.4F)
 
@@ -334,11 +334,11 @@ Public Class UF_MsgBox
                 ' responding until the download ends.
                 bytes = client.DownloadData(someImageURL)
             End Using
-            Dim MS As New MemoryStream(bytes)
-            bmp = New Bitmap(MS)
+            Dim imageStream As New MemoryStream(bytes)
+            bmp = New Bitmap(imageStream)
             PictureBox1.Image = bmp
         Catch ex As Exception
-            ' als het niet lukt niets doen, image is niet geladen
+            ' on failure nothing is done and the image stays unloaded
         End Try
     End Sub
 
