@@ -14,7 +14,7 @@ Public Class UF_FormFeedback
     Private Sub UF_FormFeedback_Load(sender As Object, e As EventArgs) Handles Me.Load
         UF_Interface.UF_apply_default_interface(Me, UF.FloatType.Message, UF.VA.SoftwareTitle, True, True, True, Nothing, ZPanel1, 0)
 
-        'theme
+        'load the theme
         Text = UF.VA.SoftwareTitle
         BackColor = UFramework_Variable_ColorBackground
         Icon = System.Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
